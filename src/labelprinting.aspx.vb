@@ -25,7 +25,7 @@ Public Partial Class CSSD_LabelPrinting
         RptLabelData.DataBind()
     End Sub
 
-    <WebMethod()> _
+    <WebMethod(EnableSession:=True)> _
     Public Shared Function DrawLabel(ByVal SubData As List(Of Dictionary(Of String, String))) As String
         Dim DtPackData As New DataTable
         Dim subItem As String = ""

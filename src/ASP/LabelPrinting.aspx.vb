@@ -8,6 +8,7 @@ Namespace ASP
     <Global.System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class cssd_labelprinting_aspx
         Inherits Global.CSSD_LabelPrinting
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 

@@ -50,7 +50,7 @@ Public Partial Class CSSD_LabelPrinting
             sbLabel.Append("<div style='position:relative;float:left;padding:2px;width:70%;color:black;'>")
             TableData = "<table width='98%' cellpadding='2'>"
             Dim i As Integer = 0
-            For Each dr As DataRow In DtPackData.Rows
+            For Each dr As DataRow In If(DtPackData, New DataTable).Rows
                 TableData += "<tr>"
                 TableData += "<td style='width:1%;'> " & i + 1 & ""
                 TableData += "</td>"

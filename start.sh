@@ -10,7 +10,11 @@ if [ "${1:-}" = stop ]; then
     exit 0
 fi
 
-pg_ctlcluster 15 main status >/dev/null 2>&1 || pg_ctlcluster 15 main start
+for i in $(seq 30); do
+    pg_isready -q && break
+    pg_ctlcluster 15 main status >/dev/null 2>&1 || pg_ctlcluster 15 main start || true
+    sleep 1
+done
 query() { (cd / && runuser -u postgres -- psql -v ON_ERROR_STOP=1 -qtAc "$1"); }
 [ "$(query "SELECT 1 FROM pg_roles WHERE rolname = 'cssd'")" = 1 ] || query "CREATE ROLE cssd LOGIN PASSWORD 'cssd'"
 [ "$(query "SELECT 1 FROM pg_database WHERE datname = 'cssd'")" = 1 ] || query "CREATE DATABASE cssd OWNER cssd"

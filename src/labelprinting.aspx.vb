@@ -30,16 +30,16 @@ Public Partial Class CSSD_LabelPrinting
         Dim DtPackData As New DataTable
         Dim subItem As String = ""
         Dim sbLabel As New StringBuilder
-        For Each qty As Dictionary(Of String, String) In SubData
+        For Each kit As Dictionary(Of String, String) In SubData
             ' Val turns a non-numeric Qty into 0 instead of throwing.
-            DtPackData = New MedProductionBLL().GetSubItemsForKit(qty("ItCode").ToString, HttpContext.Current.Session("OutletCode"), Val(qty("Qty").ToString), subItem, "")
+            DtPackData = New MedProductionBLL().GetSubItemsForKit(kit("ItCode").ToString, HttpContext.Current.Session("OutletCode"), Val(kit("Qty").ToString), subItem, "")
             ' A width of 46% plus 1% margin on each side fits two labels per row (2 × 48% = 96%).
             sbLabel.Append("<div class='LGBorder' style='width:46%;margin:1%;position:relative;float:left;border-radius:5px;min-height:100px;'>")
             sbLabel.Append("<div style='width:25%;position:relative;float:left;border-right:1px solid #DDD9D9;color:black;text-align:center;min-height: 100px;padding:2px;'>")
             ' Values posted by the client are HTML-encoded before they go into markup.
-            sbLabel.Append("<span><b>" & HttpUtility.HtmlEncode(qty("KitName").ToString.Trim) & "</b></span><br/>")
-            sbLabel.Append("<span><b>" & HttpUtility.HtmlEncode(qty("BatchNo").ToString.Trim) & "</b></span><br/>")
-            sbLabel.Append("<span>Exp Date : <b>" & HttpUtility.HtmlEncode(qty("ExpDate").ToString.Trim) & "</b></span><br/>")
+            sbLabel.Append("<span><b>" & HttpUtility.HtmlEncode(kit("KitName").ToString.Trim) & "</b></span><br/>")
+            sbLabel.Append("<span><b>" & HttpUtility.HtmlEncode(kit("BatchNo").ToString.Trim) & "</b></span><br/>")
+            sbLabel.Append("<span>Exp Date : <b>" & HttpUtility.HtmlEncode(kit("ExpDate").ToString.Trim) & "</b></span><br/>")
             sbLabel.Append("<span><b>Package</b></span><br/>")
             If Not IsNothing(DtPackData) Then
                 sbLabel.Append("<span><b>" & DtPackData.Rows.Count & " Items</b></span><br/>")

@@ -68,7 +68,6 @@ Public Partial Class CSSD_LabelPrinting
             sbLabel.Append("</div>")
             sbLabel.Append("</div>")
         Next
-        subItem = sbLabel.ToString
-        Return subItem
+        Return sbLabel.ToString
     End Function
 End Class
